@@ -1,0 +1,147 @@
+Namespace RegistryTools
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRegistryShortcut
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnxCreate = New DevComponents.DotNetBar.ButtonX()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.txtRegKey = New System.Windows.Forms.TextBox()
+        Me.lblSubKey = New System.Windows.Forms.Label()
+        Me.btnXPaste = New DevComponents.DotNetBar.ButtonX()
+        Me.gbTip = New System.Windows.Forms.GroupBox()
+        Me.lblKeyTip = New System.Windows.Forms.Label()
+        Me.Panel1.SuspendLayout()
+        Me.gbTip.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btnxCreate
+        '
+        Me.btnxCreate.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.btnxCreate.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnxCreate.ColorTable = CType(3, DevComponents.DotNetBar.eButtonColor)
+        Me.btnxCreate.Enabled = False
+        Me.btnxCreate.Location = New System.Drawing.Point(650, 5)
+        Me.btnxCreate.Name = "btnxCreate"
+        Me.btnxCreate.Size = New System.Drawing.Size(86, 30)
+        Me.btnxCreate.Style = CType(8, DevComponents.DotNetBar.eDotNetBarStyle)
+        Me.btnxCreate.TabIndex = 0
+        Me.btnxCreate.Text = "創建(&C)"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.SystemColors.Control
+        Me.Panel1.Controls.Add(Me.btnxCreate)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel1.Location = New System.Drawing.Point(0, 539)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(745, 41)
+        Me.Panel1.TabIndex = 1
+        '
+        'txtRegKey
+        '
+        Me.txtRegKey.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtRegKey.Location = New System.Drawing.Point(46, 164)
+        Me.txtRegKey.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.txtRegKey.Name = "txtRegKey"
+        Me.txtRegKey.Size = New System.Drawing.Size(570, 23)
+        Me.txtRegKey.TabIndex = 3
+        '
+        'lblSubKey
+        '
+        Me.lblSubKey.AutoSize = True
+        Me.lblSubKey.Font = New System.Drawing.Font("Microsoft JhengHei", 9.0!)
+        Me.lblSubKey.Location = New System.Drawing.Point(21, 137)
+        Me.lblSubKey.Name = "lblSubKey"
+        Me.lblSubKey.Size = New System.Drawing.Size(71, 15)
+        Me.lblSubKey.TabIndex = 2
+        Me.lblSubKey.Text = "主键名称:"
+        Me.lblSubKey.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnXPaste
+        '
+        Me.btnXPaste.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.btnXPaste.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnXPaste.ColorTable = CType(3, DevComponents.DotNetBar.eButtonColor)
+        Me.btnXPaste.Location = New System.Drawing.Point(622, 162)
+        Me.btnXPaste.Name = "btnXPaste"
+        Me.btnXPaste.Size = New System.Drawing.Size(75, 27)
+        Me.btnXPaste.Style = CType(8, DevComponents.DotNetBar.eDotNetBarStyle)
+        Me.btnXPaste.TabIndex = 22
+        Me.btnXPaste.Text = "粘贴"
+        '
+        'gbTip
+        '
+        Me.gbTip.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gbTip.Controls.Add(Me.lblKeyTip)
+        Me.gbTip.Controls.Add(Me.btnXPaste)
+        Me.gbTip.Controls.Add(Me.lblSubKey)
+        Me.gbTip.Controls.Add(Me.txtRegKey)
+        Me.gbTip.Location = New System.Drawing.Point(10, 9)
+        Me.gbTip.Name = "gbTip"
+        Me.gbTip.Size = New System.Drawing.Size(725, 519)
+        Me.gbTip.TabIndex = 0
+        Me.gbTip.TabStop = False
+        Me.gbTip.Text = "设定"
+        '
+        'lblKeyTip
+        '
+        Me.lblKeyTip.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblKeyTip.ForeColor = System.Drawing.SystemColors.ControlDarkDark
+        Me.lblKeyTip.Location = New System.Drawing.Point(18, 196)
+        Me.lblKeyTip.Name = "lblKeyTip"
+        Me.lblKeyTip.Size = New System.Drawing.Size(689, 48)
+        Me.lblKeyTip.TabIndex = 23
+        Me.lblKeyTip.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'frmRegistryShortcut
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.BackColor = System.Drawing.SystemColors.Window
+        Me.ClientSize = New System.Drawing.Size(745, 580)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.gbTip)
+        Me.Font = New System.Drawing.Font("Microsoft JhengHei", 9.0!)
+        Me.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.Name = "frmRegistryShortcut"
+        Me.Panel1.ResumeLayout(False)
+        Me.gbTip.ResumeLayout(False)
+        Me.gbTip.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnxCreate As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents txtRegKey As System.Windows.Forms.TextBox
+    Friend WithEvents lblSubKey As System.Windows.Forms.Label
+    Friend WithEvents btnXPaste As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents gbTip As System.Windows.Forms.GroupBox
+    Friend WithEvents lblKeyTip As System.Windows.Forms.Label
+End Class
+End Namespace
