@@ -38,5 +38,56 @@ Public Class RegistryFinderTests
         Finder.chbCU.Checked = False
         Assert.Empty(Search(Finder, "gammadata"))
     End Sub
+    <Fact>
+    Public Sub DeleteRemovesCheckedKeysAndValuesAfterBackingThemUp()
+        Test.Key.SetValue("alphaname", "kept value")
+        Test.Key.SetValue("other", "stays")
+        Dim folder As String = TempFolder()
+        App.RegistryLocation.InstallPath = folder
+        Assert.Equal(2, Search(Finder, "alpha").Length)
+        Using answers As New DialogAnswers("Yes", "Yes", "Save", "OK")
+            Finder.btnXDelete.PerformClick()
+            Assert.Equal(4, answers.Messages.Count)
+        End Using
+        Assert.Empty(Finder.livRegistryFinder.Items)
+        Assert.Empty(Test.Key.GetSubKeyNames)
+        Assert.Equal({"other"}, Test.Key.GetValueNames)
+        Dim backup As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder).Single)
+        Assert.Contains("[" & Test.FullPath & "\alphakey]" & vbCrLf & """betaname""=""gammadata""", backup)
+        Assert.Contains("""alphaname""=""kept value""", backup)
+        Assert.Equal("Выбранные записи были удалены.", Main.StatusLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ToRegistryOpensTheEditorAtTheSelectedRow()
+        Search(Finder, "betaname")(0).Selected = True
+        Finder.btnXGoToRegistry.PerformClick()
+        Assert.Equal("Computer\" & Test.FullPath & "\alphakey", TestKey.LastKey, ignoreCase:=True)
+    End Sub
+
+    <Fact>
+    Public Sub SelectAllShowsNoneSomeOrAllCheckedAndEnablesTheRowButtons()
+        Assert.False(Finder.chkSelectAll.Enabled)
+        Assert.False(Finder.btnXFind.Enabled)
+        Finder.txtKeyword.Text = " "
+        Assert.True(Finder.btnXFind.Enabled)
+        Dim rows As ListViewItem() = Search(Finder, "a")
+        Assert.True(rows.Length >= 2)
+        Assert.Equal(CheckState.Checked, Finder.chkSelectAll.CheckState)
+        Assert.True(Finder.btnXDelete.Enabled)
+        Assert.False(Finder.btnXGoToRegistry.Enabled)
+        UserClick(Finder.chkSelectAll)
+        Assert.Equal(CheckState.Unchecked, Finder.chkSelectAll.CheckState)
+        Assert.True(rows.All(Function(item) Not item.Checked))
+        Assert.False(Finder.btnXDelete.Enabled)
+        UserClick(Finder.chkSelectAll)
+        Assert.Equal(CheckState.Checked, Finder.chkSelectAll.CheckState)
+        Assert.True(rows.All(Function(item) item.Checked))
+        rows(0).Checked = False
+        Assert.Equal(CheckState.Indeterminate, Finder.chkSelectAll.CheckState)
+        Assert.True(Finder.btnXDelete.Enabled)
+        rows(1).Selected = True
+        Assert.True(Finder.btnXGoToRegistry.Enabled)
+    End Sub
 End Class
 End Namespace

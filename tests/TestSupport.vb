@@ -93,6 +93,13 @@ Friend Module Forms
         Return finder.livRegistryFinder.Items.Cast(Of ListViewItem).ToArray
     End Function
 
+    ''' <summary>
+    ''' A click as the user's: the control's own OnClick, which toggles a check box, then Click.
+    ''' </summary>
+    Friend Sub UserClick(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
     Friend Function Row(item As ListViewItem) As String
         Return String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(cell) cell.Text)).ToLower
     End Function
