@@ -51,5 +51,22 @@ Public Class MainWindowTests
         Assert.Equal(My.Resources.STRINGSBASE.RESTOREREGISTRYSUCCEEDED, Main.StatusLabel.Text)
         Assert.Equal("back", Test.Key.OpenSubKey("restored").GetValue("name"))
     End Sub
+    <Fact>
+    Public Sub CancelledBackupWritesNothingAndARestoreOfANonRegistryFileFails()
+        Dim folder As String = TempFolder()
+        App.RegistryLocation.InstallPath = folder
+        Using answers As New DialogAnswers("Cancel")
+            Main.BackupRegistryItem.RaiseClick()
+        End Using
+        Assert.Empty(IO.Directory.GetFiles(folder))
+        Assert.Equal("", Main.StatusLabel.Text)
+        Dim notRegistry As String = IO.Path.Combine(folder, "notes.reg")
+        IO.File.WriteAllText(notRegistry, "[HKEY_CURRENT_USER\software\" & Test.Name & "\never]")
+        Using answers As New DialogAnswers("Open|" & notRegistry)
+            Main.RestoreRegistryItem.RaiseClick()
+        End Using
+        Assert.Equal(My.Resources.STRINGSBASE.RESTOREREGISTRYFAILED, Main.StatusLabel.Text)
+        Assert.Empty(Test.Key.GetSubKeyNames)
+    End Sub
 End Class
 End Namespace

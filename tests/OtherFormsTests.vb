@@ -9,14 +9,19 @@ Public Class OtherFormsTests
     End Sub
 
     <Fact>
-    Public Sub JumperOkOpensTheEditorAtTheKey()
+    Public Sub JumperOkOpensTheEditorAtTheKeyAndShowsWhyItCannot()
         Using jumper As New frmRegistryJumper
             jumper.Show()
             jumper.RegistryLocationTextBox.Text = Test.FullPath
             jumper.ValueNameTextBox.Text = "name"
             jumper.OkButton.PerformClick()
+            Assert.Equal("Computer\" & Test.FullPath, TestKey.LastKey, ignoreCase:=True)
+            jumper.RegistryLocationTextBox.Text = "HKEY_NONE\x"
+            Using answers As New DialogAnswers("OK")
+                jumper.OkButton.PerformClick()
+                Assert.Single(answers.Messages)
+            End Using
         End Using
-        Assert.Equal("Computer\" & Test.FullPath, TestKey.LastKey, ignoreCase:=True)
     End Sub
 
     <Fact>

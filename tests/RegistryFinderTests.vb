@@ -89,5 +89,20 @@ Public Class RegistryFinderTests
         rows(1).Selected = True
         Assert.True(Finder.btnXGoToRegistry.Enabled)
     End Sub
+    <Fact>
+    Public Sub DeleteStopsUnlessConfirmedAndSkipsTheBackupWhenDeclined()
+        Search(Finder, "alphakey")
+        Using answers As New DialogAnswers("No")
+            Finder.btnXDelete.PerformClick()
+        End Using
+        Assert.Equal({"alphakey"}, Test.Key.GetSubKeyNames)
+        Assert.Equal(1, Finder.livRegistryFinder.Items.Count)
+        Using answers As New DialogAnswers("Yes", "No")
+            Finder.btnXDelete.PerformClick()
+            Assert.Equal(2, answers.Messages.Count)
+        End Using
+        Assert.Empty(Test.Key.GetSubKeyNames)
+        Assert.Null(Registry.CurrentUser.OpenSubKey(App.RegistryLocation.RegistryBasePath))
+    End Sub
 End Class
 End Namespace

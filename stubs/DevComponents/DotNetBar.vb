@@ -244,7 +244,7 @@ Namespace DevComponents.DotNetBar
         Private _imageFixedSize As Size
 
         Public Sub New()
-            MyBase.New(New CheckBox With {.Appearance = Appearance.Button, .AutoCheck = False, .FlatStyle = FlatStyle.Flat,
+            MyBase.New(New CheckBox With {.Appearance = Appearance.Button, .AutoCheck = False,
                                           .TextAlign = ContentAlignment.MiddleLeft, .ImageAlign = ContentAlignment.MiddleLeft,
                                           .TextImageRelation = TextImageRelation.ImageBeforeText})
             AddHandler View.Click, Sub(sender, e) RaiseClick()
@@ -374,12 +374,14 @@ Namespace DevComponents.DotNetBar
             Dim position As Integer = ItemSpacing
             For Each item As BaseItem In Items
                 If item.BeginGroup Then position += 2 * ItemSpacing
-                Dim preferred As Size = item.View.GetPreferredSize(Size.Empty)
+                Dim image As Image = CType(item.View, ButtonBase).Image
+                Dim preferred As Size = TextRenderer.MeasureText(item.Text, item.View.Font)
+                If image IsNot Nothing Then preferred = New Size(preferred.Width + image.Width, Math.Max(preferred.Height, image.Height))
                 If LayoutOrientation = eOrientation.Vertical Then
                     item.View.SetBounds(ItemSpacing, position, ClientSize.Width - 2 * ItemSpacing, preferred.Height + ItemSpacing)
                     position = item.View.Bottom + ItemSpacing
                 Else
-                    item.View.SetBounds(position, ItemSpacing, preferred.Width + ItemSpacing, ClientSize.Height - 2 * ItemSpacing)
+                    item.View.SetBounds(position, ItemSpacing, preferred.Width + 2 * ItemSpacing, ClientSize.Height - 2 * ItemSpacing)
                     position = item.View.Right + ItemSpacing
                 End If
                 _tips.SetToolTip(item.View, item.Tooltip)
