@@ -53,7 +53,7 @@ Namespace W10MPCL
             Get
                 Dim culture As CultureInfo = CultureInfo.CurrentUICulture
                 If culture.TwoLetterISOLanguageName <> "zh" Then Return LanguageType.English.ToString
-                If {"zh-CN", "zh-SG", "zh-Hans", "zh-CHS"}.Contains(culture.Name) OrElse culture.Name.StartsWith("zh-Hans") Then Return LanguageType.zh_cn.ToString
+                If {"zh-CN", "zh-SG", "zh-CHS"}.Contains(culture.Name) OrElse culture.Name.StartsWith("zh-Hans") Then Return LanguageType.zh_cn.ToString
                 Return LanguageType.Traditional_Chinese.ToString
             End Get
         End Property
