@@ -34,7 +34,7 @@ Public Class MainWindowTests
         Test.Key.SetValue("count", 42)
         Dim folder As String = TempFolder()
         Dim backup As String = IO.Path.Combine(folder, "whole.reg")
-        Using answers As New DialogAnswers("Save|" & backup, "No")
+        Using answers As New DialogAnswers("Save|" & backup, "Yes")
             Main.BackupRegistryItem.RaiseClick()
             Assert.Equal(My.Resources.STRINGSBASE.CONFIRMVIEWMESSAGE, answers.Messages(1))
         End Using
