@@ -26,6 +26,12 @@ Public Class MainWindowTests
         Assert.Same(finder, Main.MdiChildren(0))
         Assert.Equal(2, Main.MdiChildren.Length)
         Assert.True(Main.RegistryFinderItem.Checked And Not Main.RegistryJumperItem.Checked)
+        Dim jumper As Form = Main.MdiChildren(1)
+        finder.Close()
+        jumper.Close()
+        Main.RegistryFinderItem.RaiseClick()
+        Main.RegistryJumperItem.RaiseClick()
+        Assert.Equal(2, Main.MdiChildren.Length)
     End Sub
 
     <Fact>

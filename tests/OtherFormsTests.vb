@@ -45,6 +45,18 @@ Public Class OtherFormsTests
 
     <Fact>
     Public Sub PermissionOkSucceedsOnAKeyAndShowsTheFailureOnAMissingOne()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+        Try
+            For Each language As String In {"en-US", "zh-TW"}
+                Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(language)
+                Using permission As New frmRegistryPermission
+                    permission.Show()
+                    Assert.DoesNotContain("{", permission.lblKeyTip.Text)
+                End Using
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentUICulture = culture
+        End Try
         Using permission As New frmRegistryPermission
             permission.Show()
             permission.txtRegKey.Text = " "

@@ -45,13 +45,23 @@ Public Class RegistryFinderTests
         Dim folder As String = TempFolder()
         App.RegistryLocation.InstallPath = folder
         Assert.Equal(2, Search(Finder, "alpha").Length)
+        Using answers As New DialogAnswers("Yes", "Yes", "Save|" & IO.Path.Combine(folder, New String("x"c, 300) & ".reg"))
+            Finder.btnXDelete.PerformClick()
+            Assert.Equal(3, answers.Messages.Count)
+        End Using
+        Assert.Equal("Не в состоянии сделать копию ключей реестра!", Main.StatusLabel.Text)
+        Assert.Equal({"alphakey"}, Test.Key.GetSubKeyNames)
+        Assert.Equal(2, Finder.livRegistryFinder.Items.Count)
         Using answers As New DialogAnswers("Yes", "Yes", "Save", "OK")
             Finder.btnXDelete.PerformClick()
             Assert.Equal(4, answers.Messages.Count)
         End Using
         Assert.Empty(Finder.livRegistryFinder.Items)
-        Assert.Empty(Test.Key.GetSubKeyNames)
-        Assert.Equal({"other"}, Test.Key.GetValueNames)
+        ' Mono's registry drops every open handle of a key once one is closed, as the delete does.
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\" & Test.Name)
+            Assert.Empty(key.GetSubKeyNames)
+            Assert.Equal({"other"}, key.GetValueNames)
+        End Using
         Dim backup As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder).Single)
         Assert.Contains("[" & Test.FullPath & "\alphakey]" & vbCrLf & """betaname""=""gammadata""", backup)
         Assert.Contains("""alphaname""=""kept value""", backup)

@@ -497,8 +497,8 @@ namespace RegistryTools
 
 		private void biRegistryFinder_Click(object sender, EventArgs e)
 		{
-			// Only one finder window is created. Later clicks bring the existing one to the front.
-			if (objRegistryFinder == null)
+			// Only one finder window is open at a time. Later clicks bring the open one to the front.
+			if (objRegistryFinder == null || objRegistryFinder.IsDisposed)
 			{
 				objRegistryFinder = new frmRegistryFinder();
 				FormSetting.ShowMDIForm(objRegistryFinder, this);
@@ -512,8 +512,8 @@ namespace RegistryTools
 
 		private void biRegistryJumper_Click(object sender, EventArgs e)
 		{
-			// Only one jumper window is created. Later clicks bring the existing one to the front.
-			if (objRegistryJumper == null)
+			// Only one jumper window is open at a time. Later clicks bring the open one to the front.
+			if (objRegistryJumper == null || objRegistryJumper.IsDisposed)
 			{
 				objRegistryJumper = new frmRegistryJumper();
 				FormSetting.ShowMDIForm(objRegistryJumper, this);
@@ -529,14 +529,16 @@ namespace RegistryTools
 		{
 			try
 			{
-				Process process = new Process();
-				// The parent of the system directory is the Windows directory. For example,
-				// C:\Windows\System32 becomes C:\Windows, which is where regedit.exe is looked up.
-				process.StartInfo.FileName = Path.GetDirectoryName(Environment.SystemDirectory) + "\\regedit.exe";
-				process.Start();
-				// This blocks the UI thread for at most 5000 ms, or less if the editor exits
-				// sooner. It does not wait for the editor to close.
-				process.WaitForExit(5000);
+				using (Process process = new Process())
+				{
+					// The parent of the system directory is the Windows directory. For example,
+					// C:\Windows\System32 becomes C:\Windows, which is where regedit.exe is looked up.
+					process.StartInfo.FileName = Path.GetDirectoryName(Environment.SystemDirectory) + "\\regedit.exe";
+					process.Start();
+					// This blocks the UI thread for at most 5000 ms, or less if the editor exits
+					// sooner. It does not wait for the editor to close.
+					process.WaitForExit(5000);
+				}
 			}
 			catch (Exception ex)
 			{

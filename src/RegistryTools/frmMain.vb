@@ -36,7 +36,7 @@ Public Class frmMain
     End Sub
 
     Private Sub biRegistryFinder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryFinderItem.Click
-        If objFrmRegistryFinder Is Nothing Then
+        If objFrmRegistryFinder Is Nothing OrElse objFrmRegistryFinder.IsDisposed Then
             objFrmRegistryFinder = New frmRegistryFinder
             W7MPCL.FormSetting.ShowMDIForm(objFrmRegistryFinder, Me)
         Else
@@ -46,7 +46,7 @@ Public Class frmMain
     End Sub
 
     Private Sub biRegistryJumper_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryJumperItem.Click
-        If objFrmRegistryJumper Is Nothing Then
+        If objFrmRegistryJumper Is Nothing OrElse objFrmRegistryJumper.IsDisposed Then
             objFrmRegistryJumper = New frmRegistryJumper
             W7MPCL.FormSetting.ShowMDIForm(objFrmRegistryJumper, Me)
         Else
@@ -57,14 +57,15 @@ Public Class frmMain
 
     Private Sub biRegistryEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryEditorItem.Click
         Try
-            Dim objProcess As New Process
-            ' The parent of the system directory is returned without a trailing separator, so the
-            ' resource text must supply one.
-            objProcess.StartInfo.FileName = IO.Directory.GetParent(System.Environment.SystemDirectory).ToString + My.Resources.STRINGSBASE.REGEDITEXE
-            objProcess.Start()
-            ' This blocks the user interface for up to five seconds; the editor keeps running
-            ' after that.
-            objProcess.WaitForExit(5000)
+            Using objProcess As New Process
+                ' The parent of the system directory is returned without a trailing separator, so the
+                ' resource text must supply one.
+                objProcess.StartInfo.FileName = IO.Directory.GetParent(System.Environment.SystemDirectory).ToString + My.Resources.STRINGSBASE.REGEDITEXE
+                objProcess.Start()
+                ' This blocks the user interface for up to five seconds; the editor keeps running
+                ' after that.
+                objProcess.WaitForExit(5000)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

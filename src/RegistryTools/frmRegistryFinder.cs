@@ -129,8 +129,8 @@ namespace RegistryTools
                 // the backup call takes.
                 foreach (ListViewItem checkedItem in livRegistryFinder.CheckedItems)
                     arrayList.Add(checkedItem.Text + @"\" + checkedItem.SubItems[1].Text);
-                // A failed backup only updates the status text; deletion still goes ahead
-                // afterwards.
+                // A failed backup updates the status text and stops the delete, so nothing is
+                // removed without its backup.
                 if (W7MPCL.BackupRestoreRegistryKey.BackupRegistryKeys(W7MPCL.BackupRestoreRegistryKey.EnumBackupType.BackupAll, arrayList, FileName, objFrmMain.BarStatus, objFrmMain.ProgressBarItem1))
                 {
                     MessageBox.Show("Резервирование ключей реестра успешно!", Form0_0.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information);
@@ -140,6 +140,7 @@ namespace RegistryTools
                 {
                     objFrmMain.liStatus.Text = "Не в состоянии сделать копию ключей реестра!";
                     Application.DoEvents();
+                    return;
                 }
             }
             objFrmMain.liStatus.Text = "Удаление, ожидайте...";
@@ -195,13 +196,14 @@ namespace RegistryTools
                         }
                     }
 
-                    // A row with value data deletes only that value; passing false makes a missing
-                    // value no error.
-                    if (Operators.CompareString(current.SubItems[3].Text, "", false) != 0)
+                    // A row with a value name or value data deletes only that value; passing false
+                    // makes a missing value no error.
+                    if (Operators.CompareString(current.SubItems[2].Text, "", false) != 0 | Operators.CompareString(current.SubItems[3].Text, "", false) != 0)
                     {
                         try
                         {
-                            rootKey.OpenSubKey(current.SubItems[1].Text, true).DeleteValue(current.SubItems[2].Text, false);
+                            using (RegistryKey valueKey = rootKey.OpenSubKey(current.SubItems[1].Text, true))
+                                valueKey.DeleteValue(current.SubItems[2].Text, false);
                         }
                         catch (Exception ex3)
                         {
@@ -211,7 +213,8 @@ namespace RegistryTools
                                 if (W7MPCL.RegistryPermission.ChangeRegistrKeyPermission(rootKey, current.SubItems[1].Text, false))
                                 {
                                     Thread.Sleep(500);
-                                    rootKey.OpenSubKey(current.SubItems[1].Text, true).DeleteValue(current.SubItems[2].Text, false);
+                                    using (RegistryKey valueKey = rootKey.OpenSubKey(current.SubItems[1].Text, true))
+                                        valueKey.DeleteValue(current.SubItems[2].Text, false);
                                 }
                             }
                             catch (Exception ex4)

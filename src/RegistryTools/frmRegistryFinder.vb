@@ -90,14 +90,15 @@ Public Class frmRegistryFinder
             For Each checkedItem As ListViewItem In livRegistryFinder.CheckedItems
                 arrayList.Add(checkedItem.Text & "\" & checkedItem.SubItems(1).Text)
             Next
-            ' A failed backup only updates the status text; deletion still goes ahead
-            ' afterwards.
+            ' A failed backup updates the status text and stops the delete, so nothing is
+            ' removed without its backup.
             If BackupRestoreRegistryKey.BackupRegistryKeys(BackupRestoreRegistryKey.EnumBackupType.BackupAll, arrayList, FileName, objFrmMain.StatusBar, objFrmMain.ProgressItem) Then
                 MessageBox.Show("Резервирование ключей реестра успешно!", App.AppContainer.ApplicationInstance.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Application.DoEvents()
             Else
                 objFrmMain.StatusLabel.Text = "Не в состоянии сделать копию ключей реестра!"
                 Application.DoEvents()
+                Exit Sub
             End If
         End If
         objFrmMain.StatusLabel.Text = "Удаление, ожидайте..."
@@ -140,16 +141,20 @@ Public Class frmRegistryFinder
                     End Try
                 End If
 
-                ' A row with value data deletes only that value; passing False makes a missing
-                ' value no error.
-                If current.SubItems(3).Text <> "" Then
+                ' A row with a value name or value data deletes only that value; passing False
+                ' makes a missing value no error.
+                If current.SubItems(2).Text <> "" Or current.SubItems(3).Text <> "" Then
                     Try
-                        rootKey.OpenSubKey(current.SubItems(1).Text, True).DeleteValue(current.SubItems(2).Text, False)
+                        Using valueKey As RegistryKey = rootKey.OpenSubKey(current.SubItems(1).Text, True)
+                            valueKey.DeleteValue(current.SubItems(2).Text, False)
+                        End Using
                     Catch ex3 As Exception
                         Try
                             If RegistryPermission.ChangeRegistrKeyPermission(rootKey, current.SubItems(1).Text, False) Then
                                 Thread.Sleep(500)
-                                rootKey.OpenSubKey(current.SubItems(1).Text, True).DeleteValue(current.SubItems(2).Text, False)
+                                Using valueKey As RegistryKey = rootKey.OpenSubKey(current.SubItems(1).Text, True)
+                                    valueKey.DeleteValue(current.SubItems(2).Text, False)
+                                End Using
                             End If
                         Catch ex4 As Exception
                         End Try

@@ -12,7 +12,7 @@ Public Class frmRegistryPermission
         ' For Traditional Chinese, MultiLanguage sets nothing, so the tip label is filled here
         ' instead.
         If WMPCL.MultiLanguage.CurrentLanguage = WMPCL.MultiLanguage.LanguageType.Traditional_Chinese.ToString Then
-            lblKeyTip.Text = String.Format("請使用{0}的格式輸入，例如：[HKEY_LOCAL_MACHINE\SOFTWARE]、[hklm\software]或[hklm\software\]，以「hkcu/hkcr/hklm/hku」代表不同登錄機碼", strForExample)
+            lblKeyTip.Text = String.Format(strForExample, "", "", "")
         End If
     End Sub
 
@@ -29,7 +29,7 @@ Public Class frmRegistryPermission
             WMPCL.MultiLanguage.StringUpdateLangText(strForExample, 1872)
             WMPCL.MultiLanguage.StringUpdateLangText(strOwnershipSuccess, 3307)
             WMPCL.MultiLanguage.StringUpdateLangText(strOwnershipFailed, 3308)
-            lblKeyTip.Text = String.Format("請使用{0}的格式輸入，例如：[HKEY_LOCAL_MACHINE\SOFTWARE]、[hklm\software]或[hklm\software\]，以「hkcu/hkcr/hklm/hku」代表不同登錄機碼", strForExample)
+            lblKeyTip.Text = String.Format(strForExample, "", "", "")
         End If
     End Sub
 

@@ -39,11 +39,15 @@ Public Class frmRegistryShortcut
 
             Dim keyName As String = txtRegKey.Text
             ' Split always returns at least one element, so text without a backslash yields the
-            ' whole text as the last segment, and a trailing backslash yields an empty one.
-            Dim arr() As String = keyName.Split("\")
+            ' whole text as the last segment; a trailing backslash is dropped first.
+            Dim arr() As String = keyName.TrimEnd("\"c).Split("\")
 
             If arr.Length > 0 Then
                 Dim mainKeyName As String = arr(arr.Length - 1)
+                ' A character that a file name may not hold, such as the * key, becomes "_".
+                For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars
+                    mainKeyName = mainKeyName.Replace(invalidChar, "_"c)
+                Next
 
                 ' Ticks 用于区分文件名
                 Dim fileName As String = DateAndTime.Now.Ticks.ToString
