@@ -151,9 +151,8 @@ namespace RegistryTools
             foreach (ListViewItem checkedItem in livRegistryFinder.CheckedItems)
             {
                 current = checkedItem;
-                // rootKey stays null for any root not listed here, including HKEY_CURRENT_CONFIG,
-                // so the calls below throw and the outer catch swallows it; the row is still
-                // removed from the list.
+                // rootKey stays null for any root not listed here, so the calls below throw and
+                // the outer catch swallows it; the row is still removed from the list.
                 RegistryKey rootKey = null;
                 if (current.Text.StartsWith("HKEY_CLASSES_ROOT"))
                     rootKey = Registry.ClassesRoot;
@@ -163,6 +162,8 @@ namespace RegistryTools
                     rootKey = Registry.LocalMachine;
                 else if (current.Text.StartsWith("HKEY_USERS"))
                     rootKey = Registry.Users;
+                else if (current.Text.StartsWith("HKEY_CURRENT_CONFIG"))
+                    rootKey = Registry.CurrentConfig;
                 try
                 {
                     // A row with both value name and value data empty is treated as a whole key

@@ -108,9 +108,8 @@ Public Class frmRegistryFinder
         ' repainting on each removal.
         For Each checkedItem As ListViewItem In livRegistryFinder.CheckedItems
             current = checkedItem
-            ' rootKey stays Nothing for any root not listed here, including HKEY_CURRENT_CONFIG,
-            ' so the calls below throw and the outer Catch swallows it; the row is still
-            ' removed from the list.
+            ' rootKey stays Nothing for any root not listed here, so the calls below throw and
+            ' the outer Catch swallows it; the row is still removed from the list.
             Dim rootKey As RegistryKey = Nothing
             If current.Text.StartsWith("HKEY_CLASSES_ROOT") Then
                 rootKey = Registry.ClassesRoot
@@ -120,6 +119,8 @@ Public Class frmRegistryFinder
                 rootKey = Registry.LocalMachine
             ElseIf current.Text.StartsWith("HKEY_USERS") Then
                 rootKey = Registry.Users
+            ElseIf current.Text.StartsWith("HKEY_CURRENT_CONFIG") Then
+                rootKey = Registry.CurrentConfig
             End If
             Try
                 ' A row with both value name and value data empty is treated as a whole key

@@ -23,7 +23,7 @@ Public Class frmRegistryShortcut
             W10MPCL.MultiLanguage.ComponentUpdateLangText(gbTip, 459)
 
             W10MPCL.MultiLanguage.StringUpdateLangText(str1, 1872)
-            lblKeyTip.Text = str1 & vbCrLf & "或选择单个值名称并将包含其名称的整个路径复制到注册表编辑器的““转到键””框中。"
+            lblKeyTip.Text = str1
 
             W10MPCL.MultiLanguage.StringUpdateLangText(str2, 947)
         End If
