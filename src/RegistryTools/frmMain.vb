@@ -11,7 +11,7 @@ Public Class frmMain
         ' The form stays hidden until the startup checks pass, so it never flashes before End
         ' closes the application.
         Me.Visible = False
-        Me.Text = App.AppContainer.ApplicationInstance.Info.Title & My.Resources.STRINGSBASE.SPACECHAR & My.Resources.STRINGSBASE.CHARV26 & App.AppContainer.ApplicationInstance.Info.Version.Major & My.Resources.STRINGSBASE.EMPTYCHAR & My.Resources.STRINGSBASE.CHARVDOT & App.AppContainer.ApplicationInstance.Info.Version.Minor
+        Me.Text = My.Application.Info.Title & My.Resources.STRINGSBASE.SPACECHAR & My.Resources.STRINGSBASE.CHARV26 & My.Application.Info.Version.Major & My.Resources.STRINGSBASE.EMPTYCHAR & My.Resources.STRINGSBASE.CHARVDOT & My.Application.Info.Version.Minor
 
         ' End stops the whole process at once; no further Load step or form event runs.
         If W7MPCL.DetectWindowsVersion.WindowsVersionOK() = False Then End
@@ -80,7 +80,7 @@ Public Class frmMain
             .DefaultExt = My.Resources.STRINGSBASE.REG
             .Filter = My.Resources.STRINGSBASE.SEARCHFILTER
             .InitialDirectory = App.RegistryLocation.InstallPath
-            .Title = App.AppContainer.ApplicationInstance.Info.Title
+            .Title = My.Application.Info.Title
             If .ShowDialog() = DialogResult.Cancel Then
                 Exit Sub
             Else
@@ -97,7 +97,7 @@ Public Class frmMain
                 If W7MPCL.BackupRestoreRegistryKey.ExportRegKey(BackupRestoreRegistryFileName, "", True) = True Then
                     StatusLabel.Text = My.Resources.STRINGSBASE.BACKUPREGISTRYSUCCEEDED
                     Application.DoEvents()
-                    ButtonClicked = MessageBox.Show(My.Resources.STRINGSBASE.CONFIRMVIEWMESSAGE, App.AppContainer.ApplicationInstance.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                    ButtonClicked = MessageBox.Show(My.Resources.STRINGSBASE.CONFIRMVIEWMESSAGE, My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                     If ButtonClicked = DialogResult.Yes Then
                         Process.Start(My.Resources.STRINGSBASE.NOTEPADEXE, My.Resources.STRINGSBASE.DB26 + BackupRestoreRegistryFileName)
                     End If
@@ -114,7 +114,7 @@ Public Class frmMain
     Private Sub biRestoreRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreRegistryItem.Click
         With RestoreOpenDialog
             .Filter = My.Resources.STRINGSBASE.SEARCHFILTER
-            .Title = App.AppContainer.ApplicationInstance.Info.Title
+            .Title = My.Application.Info.Title
             .InitialDirectory = App.RegistryLocation.InstallPath
             ' Only the cursor changes here. The form stays enabled and the chosen folder is not
             ' saved back.

@@ -66,7 +66,7 @@ Public Class frmRegistryFinder
                 .DefaultExt = "reg"
                 .Filter = "Registry File(*.reg)|*.reg"
                 .InitialDirectory = App.RegistryLocation.InstallPath
-                .Title = App.AppContainer.ApplicationInstance.Info.Title
+                .Title = My.Application.Info.Title
                 If .ShowDialog() = DialogResult.Cancel Then Exit Sub
                 FileName = .FileName
                 ' The chosen folder is kept so the next backup dialog opens in the same place.
@@ -93,7 +93,7 @@ Public Class frmRegistryFinder
             ' A failed backup updates the status text and stops the delete, so nothing is
             ' removed without its backup.
             If BackupRestoreRegistryKey.BackupRegistryKeys(BackupRestoreRegistryKey.EnumBackupType.BackupAll, arrayList, FileName, objFrmMain.StatusBar, objFrmMain.ProgressItem) Then
-                MessageBox.Show("Резервирование ключей реестра успешно!", App.AppContainer.ApplicationInstance.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Резервирование ключей реестра успешно!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Application.DoEvents()
             Else
                 objFrmMain.StatusLabel.Text = "Не в состоянии сделать копию ключей реестра!"

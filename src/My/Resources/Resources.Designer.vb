@@ -1,4 +1,4 @@
-Namespace App
+Namespace My.Resources
     
     '''<summary>
     '''  A strongly-typed resource class, for looking up localized strings, etc.
@@ -6,7 +6,7 @@ Namespace App
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-    Friend Module Resources2
+    Friend Module Resources
         
         Private resourceMan As Global.System.Resources.ResourceManager
         
@@ -19,7 +19,7 @@ Namespace App
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(LocalStrings.GetString(4881), GetType(Resources2).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(Global.App.LocalStrings.GetString(4881), GetType(Resources).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -42,14 +42,14 @@ Namespace App
         
         Friend ReadOnly Property ToggleDown24() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject(LocalStrings.GetString(4928), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Global.App.LocalStrings.GetString(4928), resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
         Friend ReadOnly Property ToggleUp24() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject(LocalStrings.GetString(4953), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Global.App.LocalStrings.GetString(4953), resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
