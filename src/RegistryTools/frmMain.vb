@@ -35,7 +35,7 @@ Public Class frmMain
         W7MPCL.DPI.SetItemPanelImageFixedSize(MenuItemPanel)
     End Sub
 
-    Private Sub biRegistryFinder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryFinderItem.Click
+    Private Sub RegistryFinderItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryFinderItem.Click
         If objFrmRegistryFinder Is Nothing OrElse objFrmRegistryFinder.IsDisposed Then
             objFrmRegistryFinder = New frmRegistryFinder
             W7MPCL.FormSetting.ShowMDIForm(objFrmRegistryFinder, Me)
@@ -45,7 +45,7 @@ Public Class frmMain
         StatusLabel.Text = My.Resources.STRINGSBASE.BIREGISTRYFINDER
     End Sub
 
-    Private Sub biRegistryJumper_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryJumperItem.Click
+    Private Sub RegistryJumperItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryJumperItem.Click
         If objFrmRegistryJumper Is Nothing OrElse objFrmRegistryJumper.IsDisposed Then
             objFrmRegistryJumper = New frmRegistryJumper
             W7MPCL.FormSetting.ShowMDIForm(objFrmRegistryJumper, Me)
@@ -55,7 +55,7 @@ Public Class frmMain
         StatusLabel.Text = My.Resources.STRINGSBASE.BIREGISTRYJUMPER
     End Sub
 
-    Private Sub biRegistryEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryEditorItem.Click
+    Private Sub RegistryEditorItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistryEditorItem.Click
         Try
             Using objProcess As New Process
                 ' The parent of the system directory is returned without a trailing separator, so the
@@ -71,7 +71,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub biBackupRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupRegistryItem.Click
+    Private Sub BackupRegistryItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupRegistryItem.Click
         Dim ButtonClicked As DialogResult
         With BackupSaveDialog
             .FileName = My.Resources.STRINGSBASE.COMPUTERNAME + Format(Now(), My.Resources.STRINGSBASE.FORMATYYYYMMDD) + My.Resources.STRINGSBASE.REG4
@@ -111,7 +111,7 @@ Public Class frmMain
         End With
     End Sub
 
-    Private Sub biRestoreRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreRegistryItem.Click
+    Private Sub RestoreRegistryItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreRegistryItem.Click
         With RestoreOpenDialog
             .Filter = My.Resources.STRINGSBASE.SEARCHFILTER
             .Title = My.Application.Info.Title
@@ -138,7 +138,7 @@ Public Class frmMain
     ''' <summary>
     ''' This gives the items single-choice behaviour: only the clicked button stays checked.
     ''' </summary>
-    Private Sub ItemPanel1_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemPanel.ItemClick
+    Private Sub MenuItemPanel_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemPanel.ItemClick
         If TypeOf (sender) Is DevComponents.DotNetBar.ButtonItem Then
             ' The loop variable is typed ButtonItem, so every item in the panel must be a
             ' ButtonItem or the cast fails.

@@ -3,7 +3,7 @@ Imports W7MPCL
 Namespace RegistryTools
 Public Class frmRegistryJumper
 
-    Private Sub btnXOK_Click(sender As Object, e As EventArgs) Handles OkButton.Click
+    Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
 
         Try
             RegistryJump.RegEditJump(RegistryLocationTextBox.Text, ValueNameTextBox.Text)
@@ -14,11 +14,11 @@ Public Class frmRegistryJumper
 
     End Sub
 
-    Private Sub txtRegistryLocation_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles RegistryLocationTextBox.MouseDoubleClick
+    Private Sub RegistryLocationTextBox_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles RegistryLocationTextBox.MouseDoubleClick
         RegistryLocationTextBox.SelectAll()
     End Sub
 
-    Private Sub txtRegistryLocation_TextChanged(sender As Object, e As EventArgs) Handles RegistryLocationTextBox.TextChanged
+    Private Sub RegistryLocationTextBox_TextChanged(sender As Object, e As EventArgs) Handles RegistryLocationTextBox.TextChanged
         ' OK is enabled only for text starting with "hkey_" in any case and holding a backslash,
         ' so a bare "HKEY_USERS" keeps it disabled.
         If RegistryLocationTextBox.Text.Contains("\") AndAlso RegistryLocationTextBox.Text.ToLower.StartsWith("hkey_") Then
@@ -28,13 +28,13 @@ Public Class frmRegistryJumper
         End If
     End Sub
 
-    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles PasteButton.Click
+    Private Sub PasteButton_Click(sender As Object, e As EventArgs) Handles PasteButton.Click
         If Clipboard.ContainsText Then
             RegistryLocationTextBox.Text = Clipboard.GetText
         End If
     End Sub
 
-    Private Sub cboMainKey_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MainKeyComboBox.SelectedIndexChanged
+    Private Sub MainKeyComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MainKeyComboBox.SelectedIndexChanged
         If MainKeyComboBox.Text <> "" Then
             If RegistryLocationTextBox.Text <> "" AndAlso RegistryLocationTextBox.Text.ToLower.StartsWith("hkey_") Then
 
