@@ -42,8 +42,7 @@ Public Class frmRegistryPermission
         If String.IsNullOrEmpty(strKey) = False Then
             FormSetting.WaitCursor(True, Me, Nothing)
             Try
-                Dim blInclude As Boolean = chkIncludeSubKeys.Checked
-                If RegistryPermission.ChangeRegistryKeyPermission(strKey, False, blInclude) = True Then
+                If RegistryPermission.ChangeRegistryKeyPermission(strKey, False, chkIncludeSubKeys.Checked) = True Then
                     ShowHelpTip.ShowToastNotification(Me, strOwnershipSuccess, 4000, eToastPosition.MiddleCenter, False, False)
                 Else
                     MessageBox.Show(strOwnershipFailed, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

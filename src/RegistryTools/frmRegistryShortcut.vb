@@ -2,8 +2,8 @@ Imports W10MPCL
 
 Namespace RegistryTools
 Public Class frmRegistryShortcut
-    Dim str1 As String = "輸入鍵值"
-    Dim str2 As String = "成功创建注册表快捷方式"
+    Dim strKeyTip As String = "輸入鍵值"
+    Dim strShortcutSuccess As String = "成功创建注册表快捷方式"
 
     Private Sub frmRegistryShortcut_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MultiLanguage()
@@ -22,10 +22,10 @@ Public Class frmRegistryShortcut
             ' gbTip is updated twice; this later call decides its final text.
             W10MPCL.MultiLanguage.ComponentUpdateLangText(gbTip, 459)
 
-            W10MPCL.MultiLanguage.StringUpdateLangText(str1, 1872)
-            lblKeyTip.Text = str1
+            W10MPCL.MultiLanguage.StringUpdateLangText(strKeyTip, 1872)
+            lblKeyTip.Text = strKeyTip
 
-            W10MPCL.MultiLanguage.StringUpdateLangText(str2, 947)
+            W10MPCL.MultiLanguage.StringUpdateLangText(strShortcutSuccess, 947)
         End If
     End Sub
 
@@ -40,10 +40,10 @@ Public Class frmRegistryShortcut
             Dim keyName As String = txtRegKey.Text
             ' Split always returns at least one element, so text without a backslash yields the
             ' whole text as the last segment; a trailing backslash is dropped first.
-            Dim arr() As String = keyName.TrimEnd("\"c).Split("\")
+            Dim keySegments() As String = keyName.TrimEnd("\"c).Split("\")
 
-            If arr.Length > 0 Then
-                Dim mainKeyName As String = arr(arr.Length - 1)
+            If keySegments.Length > 0 Then
+                Dim mainKeyName As String = keySegments(keySegments.Length - 1)
                 ' A character that a file name may not hold, such as the * key, becomes "_".
                 For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars
                     mainKeyName = mainKeyName.Replace(invalidChar, "_"c)
@@ -75,8 +75,8 @@ Public Class frmRegistryShortcut
                 ' The shortcut target keeps the unexpanded %Windir% form, while the file itself
                 ' was written to the expanded path. The success toast appears only when the call
                 ' returns True.
-                If W10MPCL.Shortcut.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Desktop).ToString & "\" & lnkName, fileFullPath, "", Environment.GetFolderPath(Environment.SpecialFolder.Windows) & "\System32\shell32.dll", 0, "", "", Keys.None, ProcessWindowStyle.Normal, False) Then
-                    ShowHelpTip.ToastNotification(Me, str2, 5000, CType(4, DevComponents.DotNetBar.eToastPosition))
+                If W10MPCL.Shortcut.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\" & lnkName, fileFullPath, "", Environment.GetFolderPath(Environment.SpecialFolder.Windows) & "\System32\shell32.dll", 0, "", "", Keys.None, ProcessWindowStyle.Normal, False) Then
+                    ShowHelpTip.ToastNotification(Me, strShortcutSuccess, 5000, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
                 End If
             End If
         Catch ex As Exception
