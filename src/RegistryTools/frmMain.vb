@@ -11,7 +11,7 @@ Public Class frmMain
         ' The form stays hidden until the startup checks pass, so it never flashes before End
         ' closes the application.
         Me.Visible = False
-        Me.Text = My.Application.Info.Title & My.Resources.STRINGSBASE.SPACECHAR & My.Resources.STRINGSBASE.CHARV26 & My.Application.Info.Version.Major & My.Resources.STRINGSBASE.EMPTYCHAR & My.Resources.STRINGSBASE.CHARVDOT & My.Application.Info.Version.Minor
+        Me.Text = My.Application.Info.Title & My.Resources.STRINGSBASE.SPACECHAR & My.Resources.STRINGSBASE.CHARV & My.Application.Info.Version.Major & My.Resources.STRINGSBASE.EMPTYCHAR & My.Resources.STRINGSBASE.CHARVDOT & My.Application.Info.Version.Minor
 
         ' End stops the whole process at once; no further Load step or form event runs.
         If W7MPCL.DetectWindowsVersion.WindowsVersionOK() = False Then End
@@ -74,7 +74,7 @@ Public Class frmMain
     Private Sub BackupRegistryItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupRegistryItem.Click
         Dim ButtonClicked As DialogResult
         With BackupSaveDialog
-            .FileName = My.Resources.STRINGSBASE.COMPUTERNAME + Format(Now(), My.Resources.STRINGSBASE.FORMATYYYYMMDD) + My.Resources.STRINGSBASE.REG4
+            .FileName = My.Resources.STRINGSBASE.COMPUTERNAME + Format(Now(), My.Resources.STRINGSBASE.FORMATYYYYMMDD) + My.Resources.STRINGSBASE.DOTREG
             .OverwritePrompt = True
             .AddExtension = True
             .DefaultExt = My.Resources.STRINGSBASE.REG
@@ -99,7 +99,7 @@ Public Class frmMain
                     Application.DoEvents()
                     ButtonClicked = MessageBox.Show(My.Resources.STRINGSBASE.CONFIRMVIEWMESSAGE, My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                     If ButtonClicked = DialogResult.Yes Then
-                        Process.Start(My.Resources.STRINGSBASE.NOTEPADEXE, My.Resources.STRINGSBASE.DB26 + BackupRestoreRegistryFileName)
+                        Process.Start(My.Resources.STRINGSBASE.NOTEPADEXE, My.Resources.STRINGSBASE.NOTEPADARGUMENTPREFIX + BackupRestoreRegistryFileName)
                     End If
                 Else
                     StatusLabel.Text = My.Resources.STRINGSBASE.BACKUPREGISTRYFAILED
