@@ -9,6 +9,7 @@ using Microsoft.Win32;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 using W7MPCL;
+using RegistryTools.My;
 using static ns0.Class1;
 
 namespace RegistryTools
@@ -26,7 +27,7 @@ namespace RegistryTools
             Resize += frmRegistryFinder_Resize;
             // Builds a per-application key path from the company name and the two parts of the
             // title split on the first hyphen; a title without a hyphen throws here.
-            appRegistryKey = @"Software\" + Strings.Trim(Form0_0.Info.CompanyName) + @"\" + Strings.Trim(Form0_0.Info.Title.ToString().Split(Conversions.ToChar("-"))[0]) + @"\" + Strings.Trim(Form0_0.Info.Title.ToString().Split(Conversions.ToChar("-"))[1]);
+            appRegistryKey = @"Software\" + Strings.Trim(MyProject.Application.Info.CompanyName) + @"\" + Strings.Trim(MyProject.Application.Info.Title.Split('-')[0]) + @"\" + Strings.Trim(MyProject.Application.Info.Title.Split('-')[1]);
             InitializeComponent();
         }
 
@@ -87,7 +88,6 @@ namespace RegistryTools
 
         private void btnXDelete_Click(object sender, EventArgs e)
         {
-            ListViewItem current;
             if (MessageBox.Show("Вы уверены удалить проверенные записи?", "Вопрос", MessageBoxButtons.YesNo, MessageBoxIcon.Question) != DialogResult.Yes)
                 return;
             // Declining the backup skips straight to deletion; cancelling the save dialog aborts
@@ -100,13 +100,13 @@ namespace RegistryTools
                 sfd.AddExtension = true;
                 sfd.DefaultExt = "reg";
                 sfd.Filter = "Registry File(*.reg)|*.reg";
-                sfd.InitialDirectory = ns0.Class6.String_0;
-                sfd.Title = Form0_0.Info.Title;
+                sfd.InitialDirectory = MyRegistry.RegistryPath;
+                sfd.Title = MyProject.Application.Info.Title;
                 if (sfd.ShowDialog() == DialogResult.Cancel)
                     return;
                 string FileName = sfd.FileName;
                 // The chosen folder is kept so the next backup dialog opens in the same place.
-                ns0.Class6.String_0 = Path.GetDirectoryName(FileName);
+                MyRegistry.RegistryPath = Path.GetDirectoryName(FileName);
                 try
                 {
                     // The chosen backup file is deleted first and the loop waits until it is gone,
@@ -121,7 +121,6 @@ namespace RegistryTools
                     ProjectData.SetProjectError(ex);
                     ProjectData.ClearProjectError();
                 }
-                sfd = null;
                 objFrmMain.liStatus.Text = "Резервирование ключей реестра, которые будут удалены, ожидайте...";
                 Application.DoEvents();
                 var arrayList = new ArrayList();
@@ -133,7 +132,7 @@ namespace RegistryTools
                 // removed without its backup.
                 if (W7MPCL.BackupRestoreRegistryKey.BackupRegistryKeys(W7MPCL.BackupRestoreRegistryKey.EnumBackupType.BackupAll, arrayList, FileName, objFrmMain.BarStatus, objFrmMain.ProgressBarItem1))
                 {
-                    MessageBox.Show("Резервирование ключей реестра успешно!", Form0_0.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show("Резервирование ключей реестра успешно!", MyProject.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information);
                     Application.DoEvents();
                 }
                 else
@@ -148,9 +147,8 @@ namespace RegistryTools
             livRegistryFinder.BeginUpdate();
             // Rows are removed while walking CheckedItems; BeginUpdate above keeps the list from
             // repainting on each removal.
-            foreach (ListViewItem checkedItem in livRegistryFinder.CheckedItems)
+            foreach (ListViewItem current in livRegistryFinder.CheckedItems)
             {
-                current = checkedItem;
                 // rootKey stays null for any root not listed here, so the calls below throw and
                 // the outer catch swallows it; the row is still removed from the list.
                 RegistryKey rootKey = null;
@@ -261,31 +259,29 @@ namespace RegistryTools
             // Setting every item fires ItemChecked once per row, so refreshing is held off until
             // the loop ends.
             allowRefresh = false;
-            bool Checked = chkSelectAll.Checked;
             foreach (ListViewItem item in livRegistryFinder.Items)
-                item.Checked = Checked;
+                item.Checked = chkSelectAll.Checked;
             allowRefresh = true;
             RefreshControlStates(livRegistryFinder);
         }
 
         private void RefreshControlStates(ListView listView)
         {
-            int num;
-            int count = listView.Items.Count;
-            num = listView.CheckedItems.Count;
-            int count2 = listView.SelectedItems.Count;
-            if (count > 0)
+            int itemCount = listView.Items.Count;
+            int checkedCount = listView.CheckedItems.Count;
+            int selectedCount = listView.SelectedItems.Count;
+            if (itemCount > 0)
             {
                 chkSelectAll.Enabled = true;
                 // Select All mirrors the checked count: none gives Unchecked, some gives
                 // Indeterminate, all gives Checked. With 10 rows and 4 checked it shows
                 // Indeterminate.
-                if (num == 0)
+                if (checkedCount == 0)
                 {
                     btnXDelete.Enabled = false;
                     chkSelectAll.CheckState = CheckState.Unchecked;
                 }
-                else if (num > 0 & num < count)
+                else if (checkedCount > 0 & checkedCount < itemCount)
                 {
                     btnXDelete.Enabled = true;
                     chkSelectAll.CheckState = CheckState.Indeterminate;
@@ -296,7 +292,7 @@ namespace RegistryTools
                     chkSelectAll.CheckState = CheckState.Checked;
                 }
 
-                if (count2 > 0)
+                if (selectedCount > 0)
                     btnXGoToRegistry.Enabled = true;
                 else
                     btnXGoToRegistry.Enabled = false;

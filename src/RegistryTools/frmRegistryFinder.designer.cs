@@ -354,7 +354,7 @@ namespace RegistryTools
             _Panel1.PerformLayout();
             ResumeLayout(false);
             PerformLayout();
-            ldr.a.load_resources(this);
+            ldr.ResourceLoader.LoadResources(this);
         }
 
         internal virtual DevComponents.DotNetBar.TabItem TabItem1

@@ -53,7 +53,6 @@ Public Class frmRegistryFinder
     End Sub
 
     Private Sub btnXDelete_Click(sender As Object, e As EventArgs) Handles btnXDelete.Click
-        Dim current As ListViewItem
         Dim FileName As String
         If MessageBox.Show("Вы уверены удалить проверенные записи?", "Вопрос", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
         ' Declining the backup skips straight to deletion; cancelling the save dialog aborts
@@ -106,8 +105,7 @@ Public Class frmRegistryFinder
         livRegistryFinder.BeginUpdate()
         ' Rows are removed while walking CheckedItems; BeginUpdate above keeps the list from
         ' repainting on each removal.
-        For Each checkedItem As ListViewItem In livRegistryFinder.CheckedItems
-            current = checkedItem
+        For Each current As ListViewItem In livRegistryFinder.CheckedItems
             ' rootKey stays Nothing for any root not listed here, so the calls below throw and
             ' the outer Catch swallows it; the row is still removed from the list.
             Dim rootKey As RegistryKey = Nothing
@@ -188,28 +186,26 @@ Public Class frmRegistryFinder
         ' Setting every item fires ItemChecked once per row, so refreshing is held off until
         ' the loop ends.
         allowRefresh = False
-        Dim Checked As Boolean = chkSelectAll.Checked
         For Each item As ListViewItem In livRegistryFinder.Items
-            item.Checked = Checked
+            item.Checked = chkSelectAll.Checked
         Next
         allowRefresh = True
         RefreshControlStates(livRegistryFinder)
     End Sub
 
     Private Sub RefreshControlStates(listView As ListView)
-        Dim num As Integer
-        Dim count As Integer = listView.Items.Count
-        num = listView.CheckedItems.Count
-        Dim count2 As Integer = listView.SelectedItems.Count
-        If count > 0 Then
+        Dim itemCount As Integer = listView.Items.Count
+        Dim checkedCount As Integer = listView.CheckedItems.Count
+        Dim selectedCount As Integer = listView.SelectedItems.Count
+        If itemCount > 0 Then
             chkSelectAll.Enabled = True
             ' Select All mirrors the checked count: none gives Unchecked, some gives
             ' Indeterminate, all gives Checked. With 10 rows and 4 checked it shows
             ' Indeterminate.
-            If num = 0 Then
+            If checkedCount = 0 Then
                 btnXDelete.Enabled = False
                 chkSelectAll.CheckState = CheckState.Unchecked
-            ElseIf num > 0 And num < count Then
+            ElseIf checkedCount > 0 And checkedCount < itemCount Then
                 btnXDelete.Enabled = True
                 chkSelectAll.CheckState = CheckState.Indeterminate
             Else
@@ -217,7 +213,7 @@ Public Class frmRegistryFinder
                 chkSelectAll.CheckState = CheckState.Checked
             End If
 
-            If count2 > 0 Then
+            If selectedCount > 0 Then
                 btnXGoToRegistry.Enabled = True
             Else
                 btnXGoToRegistry.Enabled = False
