@@ -110,13 +110,9 @@ namespace RegistryTools
 			PanelEx1.ColorSchemeStyle = eDotNetBarStyle.StyleManagerControlled;
 			PanelEx1.Dock = DockStyle.Top;
 			PanelEx1.Font = new Font("Segoe UI", 12f, FontStyle.Bold, GraphicsUnit.Point, 134);
-			PanelEx panelEx = PanelEx1;
-			Point location = new Point(0, 0);
-			panelEx.Location = location;
+			PanelEx1.Location = new Point(0, 0);
 			PanelEx1.Name = "PanelEx1";
-			PanelEx panelEx2 = PanelEx1;
-			Size size = new Size(767, 40);
-			panelEx2.Size = size;
+			PanelEx1.Size = new Size(767, 40);
 			PanelEx1.Style.Alignment = StringAlignment.Center;
 			PanelEx1.Style.BackColor1.ColorSchemePart = eColorSchemePart.PanelBackground;
 			PanelEx1.Style.BackColor2.ColorSchemePart = eColorSchemePart.PanelBackground2;
@@ -132,88 +128,62 @@ namespace RegistryTools
 			ItemPanel1.BackgroundStyle.CornerType = eCornerType.Square;
 			ItemPanel1.ContainerControlProcessDialogKey = true;
 			ItemPanel1.Dock = DockStyle.Left;
-			SubItemsCollection items = ItemPanel1.Items;
-			BaseItem[] items2 = new BaseItem[5]
+			ItemPanel1.Items.AddRange(new BaseItem[]
 			{
 				biRegistryFinder,
 				biRegistryJumper,
 				biRegistryEditor,
 				biBackupRegistry,
 				biRestoreRegistry
-			};
-			items.AddRange(items2);
+			});
 			ItemPanel1.ItemSpacing = 7;
 			ItemPanel1.LayoutOrientation = eOrientation.Vertical;
-			ItemPanel itemPanel = ItemPanel1;
-			location = new Point(0, 40);
-			itemPanel.Location = location;
-			ItemPanel itemPanel2 = ItemPanel1;
-			System.Windows.Forms.Padding margin = new System.Windows.Forms.Padding(3, 4, 3, 4);
-			itemPanel2.Margin = margin;
+			ItemPanel1.Location = new Point(0, 40);
+			ItemPanel1.Margin = new System.Windows.Forms.Padding(3, 4, 3, 4);
 			ItemPanel1.Name = "ItemPanel1";
-			ItemPanel itemPanel3 = ItemPanel1;
-			size = new Size(155, 488);
-			itemPanel3.Size = size;
+			ItemPanel1.Size = new Size(155, 488);
 			ItemPanel1.Style = eDotNetBarStyle.StyleManagerControlled;
 			ItemPanel1.TabIndex = 52;
 			biRegistryFinder.ButtonStyle = eButtonStyle.ImageAndText;
 			biRegistryFinder.Image = (Image)componentResourceManager.GetObject("biRegistryFinder.Image");
-			ButtonItem buttonItem = biRegistryFinder;
-			size = new Size(24, 24);
-			buttonItem.ImageFixedSize = size;
+			biRegistryFinder.ImageFixedSize = new Size(24, 24);
 			biRegistryFinder.Name = "biRegistryFinder";
 			biRegistryFinder.Text = "Registry Finder";
 			biRegistryJumper.ButtonStyle = eButtonStyle.ImageAndText;
 			biRegistryJumper.Image = (Image)componentResourceManager.GetObject("biRegistryJumper.Image");
-			ButtonItem buttonItem2 = biRegistryJumper;
-			size = new Size(24, 24);
-			buttonItem2.ImageFixedSize = size;
+			biRegistryJumper.ImageFixedSize = new Size(24, 24);
 			biRegistryJumper.Name = "biRegistryJumper";
 			biRegistryJumper.Text = "Registry Jumper";
 			biRegistryEditor.ButtonStyle = eButtonStyle.ImageAndText;
 			biRegistryEditor.Image = (Image)componentResourceManager.GetObject("biRegistryEditor.Image");
-			ButtonItem buttonItem3 = biRegistryEditor;
-			size = new Size(24, 24);
-			buttonItem3.ImageFixedSize = size;
+			biRegistryEditor.ImageFixedSize = new Size(24, 24);
 			biRegistryEditor.Name = "biRegistryEditor";
 			biRegistryEditor.Text = "Registry Editor";
 			biBackupRegistry.BeginGroup = true;
 			biBackupRegistry.ButtonStyle = eButtonStyle.ImageAndText;
 			biBackupRegistry.Image = (Image)componentResourceManager.GetObject("biBackupRegistry.Image");
-			ButtonItem buttonItem4 = biBackupRegistry;
-			size = new Size(24, 24);
-			buttonItem4.ImageFixedSize = size;
+			biBackupRegistry.ImageFixedSize = new Size(24, 24);
 			biBackupRegistry.Name = "biBackupRegistry";
 			biBackupRegistry.Text = "Backup Registry";
 			biBackupRegistry.Tooltip = "Резервирует весь реестр.";
 			biRestoreRegistry.ButtonStyle = eButtonStyle.ImageAndText;
 			biRestoreRegistry.Image = (Image)componentResourceManager.GetObject("biRestoreRegistry.Image");
-			ButtonItem buttonItem5 = biRestoreRegistry;
-			size = new Size(24, 24);
-			buttonItem5.ImageFixedSize = size;
+			biRestoreRegistry.ImageFixedSize = new Size(24, 24);
 			biRestoreRegistry.Name = "biRestoreRegistry";
 			biRestoreRegistry.Text = "Restore Registry";
 			biRestoreRegistry.Tooltip = "Восстанавливает Рееестр из файла .reg.";
 			BarStatus.BarType = eBarType.StatusBar;
 			BarStatus.Dock = DockStyle.Bottom;
 			BarStatus.Font = new Font("Segoe UI", 9.5f, FontStyle.Regular, GraphicsUnit.Point, 134);
-			SubItemsCollection statusItems = BarStatus.Items;
-			BaseItem[] items3 = new BaseItem[2]
+			BarStatus.Items.AddRange(new BaseItem[]
 			{
 				liStatus,
 				ProgressBarItem1
-			};
-			statusItems.AddRange(items3);
-			Bar barStatus = BarStatus;
-			location = new Point(155, 508);
-			barStatus.Location = location;
-			Bar barStatus2 = BarStatus;
-			System.Windows.Forms.Padding margin2 = new System.Windows.Forms.Padding(3, 4, 3, 4);
-			barStatus2.Margin = margin2;
+			});
+			BarStatus.Location = new Point(155, 508);
+			BarStatus.Margin = new System.Windows.Forms.Padding(3, 4, 3, 4);
 			BarStatus.Name = "BarStatus";
-			Bar barStatus3 = BarStatus;
-			size = new Size(612, 20);
-			barStatus3.Size = size;
+			BarStatus.Size = new Size(612, 20);
 			BarStatus.Stretch = true;
 			BarStatus.Style = eDotNetBarStyle.StyleManagerControlled;
 			BarStatus.TabIndex = 53;
@@ -232,8 +202,7 @@ namespace RegistryTools
 			ProgressBarItem1.RecentlyUsed = false;
 			ProgressBarItem1.Visible = false;
 			ProgressBarItem1.Width = 200;
-			SizeF autoScaleDimensions = new SizeF(96f, 96f);
-			base.AutoScaleDimensions = autoScaleDimensions;
+			base.AutoScaleDimensions = new SizeF(96f, 96f);
 			base.AutoScaleMode = AutoScaleMode.Dpi;
 			base.ClientSize = new Size(767, 528);
 			Controls.Add(BarStatus);
@@ -300,15 +269,14 @@ namespace RegistryTools
 				// Each of these setters detaches the handler from the old item before attaching it
 				// to the new one. Reassigning the field therefore never leaves a handler on a
 				// discarded item or subscribes it twice.
-				EventHandler value2 = ItemPanel1_ItemClick;
 				if (_ItemPanel1 != null)
 				{
-					((ItemControl)_ItemPanel1).ItemClick -= value2;
+					_ItemPanel1.ItemClick -= ItemPanel1_ItemClick;
 				}
 				_ItemPanel1 = value;
 				if (_ItemPanel1 != null)
 				{
-					((ItemControl)_ItemPanel1).ItemClick += value2;
+					_ItemPanel1.ItemClick += ItemPanel1_ItemClick;
 				}
 			}
 		}
@@ -322,15 +290,14 @@ namespace RegistryTools
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = biRegistryFinder_Click;
 				if (_biRegistryFinder != null)
 				{
-					((BaseItem)_biRegistryFinder).Click -= value2;
+					_biRegistryFinder.Click -= biRegistryFinder_Click;
 				}
 				_biRegistryFinder = value;
 				if (_biRegistryFinder != null)
 				{
-					((BaseItem)_biRegistryFinder).Click += value2;
+					_biRegistryFinder.Click += biRegistryFinder_Click;
 				}
 			}
 		}
@@ -344,15 +311,14 @@ namespace RegistryTools
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = biRegistryJumper_Click;
 				if (_biRegistryJumper != null)
 				{
-					((BaseItem)_biRegistryJumper).Click -= value2;
+					_biRegistryJumper.Click -= biRegistryJumper_Click;
 				}
 				_biRegistryJumper = value;
 				if (_biRegistryJumper != null)
 				{
-					((BaseItem)_biRegistryJumper).Click += value2;
+					_biRegistryJumper.Click += biRegistryJumper_Click;
 				}
 			}
 		}
@@ -366,15 +332,14 @@ namespace RegistryTools
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = biRegistryEditor_Click;
 				if (_biRegistryEditor != null)
 				{
-					((BaseItem)_biRegistryEditor).Click -= value2;
+					_biRegistryEditor.Click -= biRegistryEditor_Click;
 				}
 				_biRegistryEditor = value;
 				if (_biRegistryEditor != null)
 				{
-					((BaseItem)_biRegistryEditor).Click += value2;
+					_biRegistryEditor.Click += biRegistryEditor_Click;
 				}
 			}
 		}
@@ -388,15 +353,14 @@ namespace RegistryTools
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = biBackupRegistry_Click;
 				if (_biBackupRegistry != null)
 				{
-					((BaseItem)_biBackupRegistry).Click -= value2;
+					_biBackupRegistry.Click -= biBackupRegistry_Click;
 				}
 				_biBackupRegistry = value;
 				if (_biBackupRegistry != null)
 				{
-					((BaseItem)_biBackupRegistry).Click += value2;
+					_biBackupRegistry.Click += biBackupRegistry_Click;
 				}
 			}
 		}
@@ -410,15 +374,14 @@ namespace RegistryTools
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = biRestoreRegistry_Click;
 				if (_biRestoreRegistry != null)
 				{
-					((BaseItem)_biRestoreRegistry).Click -= value2;
+					_biRestoreRegistry.Click -= biRestoreRegistry_Click;
 				}
 				_biRestoreRegistry = value;
 				if (_biRestoreRegistry != null)
 				{
-					((BaseItem)_biRestoreRegistry).Click += value2;
+					_biRestoreRegistry.Click += biRestoreRegistry_Click;
 				}
 			}
 		}
@@ -468,7 +431,7 @@ namespace RegistryTools
 			// The form stays hidden while title, colour scheme, MDI style and height are set. It
 			// is shown again only at the end of this method.
 			Visible = false;
-			Text = MyProject.Application.Info.Title + " v" + Conversions.ToString(MyProject.Application.Info.Version.Major) + "." + Conversions.ToString(MyProject.Application.Info.Version.Minor);
+			Text = MyProject.Application.Info.Title + " v" + MyProject.Application.Info.Version.Major + "." + MyProject.Application.Info.Version.Minor;
 			// The app ends here if the Windows version check fails, another instance is already
 			// running, or the registration and password check does not pass. Nothing below runs in
 			// that case.
@@ -543,8 +506,7 @@ namespace RegistryTools
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				MessageBox.Show(ex2.Message);
+				MessageBox.Show(ex.Message);
 				ProjectData.ClearProjectError();
 			}
 		}
